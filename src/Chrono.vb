@@ -52,6 +52,7 @@ Public Class Chrono
     Private Sub SaveDefaultLanguage()
 
         My.Settings.Language = textData.DefaultLanguage
+        My.Settings.Save()
 
         ' Only "en" and "fr" set a status message. Any other value leaves the status text
         ' unchanged.
