@@ -315,7 +315,10 @@ Public Class Chrono
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
+        ' Copy clears the selection, so the lap it copied is selected again for Delete.
+        Dim itemNumber As Integer = ListBoxTimes.SelectedIndex
         CopyButton.PerformClick()
+        ListBoxTimes.SelectedIndex = itemNumber
         DeleteButton.PerformClick()
     End Sub
 End Class
