@@ -70,6 +70,8 @@ Public Class Chrono
     End Function
 
     Private Sub StartButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartButton.Click
+        ' Every branch below sets a new image; the one it replaces is disposed at the end.
+        Dim oldImage As Image = StartButton.Image
 
         ' The Time objects are created only on the first Start. The other handlers return while
         ' firstStart is true, so they never use them before then.
@@ -100,6 +102,8 @@ Public Class Chrono
                 stopOn = False
             End If
         End If
+
+        oldImage.Dispose()
 
         ' The display updates only while running. MainTimer ticks every 10 ms.
         MainTimer.Enabled = Not stopOn
